@@ -276,6 +276,7 @@ Partial Class mainForm
         '
         Me.CaptureToolStripMenuItem.Image = CType(resources.GetObject("CaptureToolStripMenuItem.Image"), System.Drawing.Image)
         Me.CaptureToolStripMenuItem.Name = "CaptureToolStripMenuItem"
+        Me.CaptureToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.F3
         Me.CaptureToolStripMenuItem.Size = New System.Drawing.Size(261, 22)
         Me.CaptureToolStripMenuItem.Text = "Αποθήκευση οθόνης σε εικόνα [F3]"
         '

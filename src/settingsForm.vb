@@ -97,7 +97,7 @@ Public Class settingsForm
             CompNameLabel.Text = ""
 
 
-            WebReq = System.Net.WebRequest.Create("https://www.settings.example/settings/getSettings.asp?ConnCode=" & ConnCode & "&MachineID=" & MachineIDText & "&ComputerName=" & ComputerName)
+            WebReq = System.Net.WebRequest.Create(My.Settings.SettingsURL & "?ConnCode=" & ConnCode & "&MachineID=" & MachineIDText & "&ComputerName=" & ComputerName)
 
             ' A non-success HTTP status throws here and is reported by the Catch.
             WebResp = WebReq.GetResponse()

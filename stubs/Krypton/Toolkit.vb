@@ -1,0 +1,219 @@
+' Stand-in for the Krypton Suite's toolkit (ComponentFactory.Krypton.Toolkit), which no registry here serves:
+' plain Windows Forms controls with only the members that Ralmelin's forms use. Palettes and styles are kept, not drawn.
+Namespace ComponentFactory.Krypton.Toolkit
+
+    Public Enum PaletteModeManager
+        ProfessionalSystem
+        ProfessionalOffice2003
+        Office2007Blue
+        Office2007Silver
+        Office2007Black
+        Office2010Blue
+        Office2010Silver
+        Office2010Black
+        SparkleBlue
+        SparkleOrange
+        SparklePurple
+    End Enum
+
+    Public Enum PaletteMode
+        Office2010Blue
+    End Enum
+
+    Public Enum LabelStyle
+        NormalPanel
+        ItalicPanel
+    End Enum
+
+    Public Enum TabBorderStyle
+        OneNote
+    End Enum
+
+    Public Enum TabStyle
+        OneNote
+    End Enum
+
+    Public Enum PaletteBackStyle
+        PanelClient
+    End Enum
+
+    Public Enum PaletteBorderStyle
+        HeaderCalendar
+    End Enum
+
+    Public Enum PaletteButtonStyle
+        Form
+    End Enum
+
+    Public Enum PaletteButtonSpecStyle
+        FormClose
+    End Enum
+
+    ''' <summary>Keeps the palette mode that all forms share.</summary>
+    Public Class KryptonManager
+        Inherits Component
+
+        Private Shared _globalPaletteMode As PaletteModeManager = PaletteModeManager.Office2007Blue
+
+        Public Sub New(ByVal container As IContainer)
+            container.Add(Me)
+        End Sub
+
+        Public Property GlobalPaletteMode As PaletteModeManager
+            Get
+                Return _globalPaletteMode
+            End Get
+            Set(ByVal value As PaletteModeManager)
+                _globalPaletteMode = value
+            End Set
+        End Property
+    End Class
+
+    Public Class KryptonForm
+        Inherits Form
+    End Class
+
+    Public Class KryptonPanel
+        Inherits Panel
+        Implements ISupportInitialize
+
+        Public Property PaletteMode As PaletteMode
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+    End Class
+
+    ''' <summary>The text, heading and image of the control that owns it.</summary>
+    Public Class ControlValues
+        Private ReadOnly _owner As Object
+
+        Public Sub New(ByVal owner As Object)
+            _owner = owner
+        End Sub
+
+        Public Property Text As String
+            Get
+                Return _owner.Text
+            End Get
+            Set(ByVal value As String)
+                _owner.Text = value
+            End Set
+        End Property
+
+        Public Property Heading As String
+            Get
+                Return Text
+            End Get
+            Set(ByVal value As String)
+                Text = value
+            End Set
+        End Property
+
+        Public Property Image As Image
+            Get
+                Return _owner.Image
+            End Get
+            Set(ByVal value As Image)
+                _owner.Image = value
+            End Set
+        End Property
+    End Class
+
+    Public Class ButtonSpecAny
+        Inherits Component
+
+        Public Event Click As EventHandler
+
+        Public Property Tag As Object
+        Public Property Style As PaletteButtonStyle
+        Public Property Type As PaletteButtonSpecStyle
+        Public Property UniqueName As String
+
+        Friend Sub PerformClick()
+            RaiseEvent Click(Me, EventArgs.Empty)
+        End Sub
+    End Class
+
+    Public Class KryptonButton
+        Inherits Button
+
+        Public ReadOnly Property Values As New ControlValues(Me)
+    End Class
+
+    Public Class KryptonLabel
+        Inherits Label
+
+        Public ReadOnly Property Values As New ControlValues(Me)
+        Public Property LabelStyle As LabelStyle
+
+        Public Sub New()
+            AutoSize = True
+            ImageAlign = ContentAlignment.MiddleLeft
+        End Sub
+    End Class
+
+    Public Class KryptonLinkLabel
+        Inherits LinkLabel
+
+        Public ReadOnly Property Values As New ControlValues(Me)
+
+        Public Sub New()
+            AutoSize = True
+        End Sub
+    End Class
+
+    Public Class KryptonGroupBox
+        Inherits GroupBox
+        Implements ISupportInitialize
+
+        Public ReadOnly Property Values As New ControlValues(Me)
+        Public ReadOnly Property Panel As New KryptonPanel With {.Dock = DockStyle.Fill}
+
+        Public Sub New()
+            Controls.Add(Panel)
+        End Sub
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+    End Class
+
+    Public Class KryptonMaskedTextBox
+        Inherits MaskedTextBox
+    End Class
+
+    Public Class PaletteBack
+        Public Property Color1 As Color
+    End Class
+
+    Public Class PaletteInputState
+        Public ReadOnly Property Back As New PaletteBack
+    End Class
+
+    Public Class KryptonTextBox
+        Inherits TextBox
+
+        Public ReadOnly Property StateCommon As New PaletteInputState
+    End Class
+
+    Public Class KryptonRichTextBox
+        Inherits RichTextBox
+
+        Public ReadOnly Property ButtonSpecs As New List(Of ButtonSpecAny)
+        Public Property AllowButtonSpecToolTips As Boolean
+    End Class
+
+    Public Class KryptonDataGridView
+        Inherits DataGridView
+    End Class
+
+    Public Class KryptonDataGridViewCheckBoxColumn
+        Inherits DataGridViewCheckBoxColumn
+    End Class
+
+End Namespace
