@@ -208,8 +208,32 @@ Namespace ComponentFactory.Krypton.Toolkit
         Public Property AllowButtonSpecToolTips As Boolean
     End Class
 
+    ''' <summary>
+    ''' A DataGridView that raises RowValidating when the current cell leaves its row (a cancel keeps it there),
+    ''' and UserDeletingRow before the Delete key removes the selected rows, as the grid does on Windows.
+    ''' </summary>
     Public Class KryptonDataGridView
         Inherits DataGridView
+
+        Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
+            If CurrentCell IsNot Nothing AndAlso rowIndex <> CurrentCell.RowIndex Then
+                Dim e As New DataGridViewCellCancelEventArgs(CurrentCell.ColumnIndex, CurrentCell.RowIndex)
+                OnRowValidating(e)
+                If e.Cancel Then Return False
+            End If
+            Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
+        End Function
+
+        Protected Overrides Function ProcessDataGridViewKey(ByVal e As KeyEventArgs) As Boolean
+            If e.KeyCode = Keys.Delete AndAlso AllowUserToDeleteRows Then
+                For Each row As DataGridViewRow In SelectedRows
+                    Dim deleting As New DataGridViewRowCancelEventArgs(row)
+                    If Not row.IsNewRow Then OnUserDeletingRow(deleting)
+                    If deleting.Cancel Then Return True
+                Next
+            End If
+            Return MyBase.ProcessDataGridViewKey(e)
+        End Function
     End Class
 
     Public Class KryptonDataGridViewCheckBoxColumn

@@ -1,0 +1,27 @@
+#!/usr/bin/env bash
+# Builds the program, its stand-ins and its tests, then:
+#   bash ralmelin.sh test    runs the tests under Xvfb
+#   bash ralmelin.sh start   installs the setup stand-in, starts the settings server stand-in on 127.0.0.1:8765
+#                            and starts the program from its folder, with its settings address pointed there
+set -eo pipefail
+cd "$(dirname "$0")"
+export MONO_IOMAP=all
+dotnet build tests/Tests.vbproj -nologo -v q
+app=src/bin/Debug/net48
+mkdir -p "$app/SSH" "$app/updates" tests/bin/Debug/net48/SSH
+# The tunnel stand-in is bundled into a native executable so that its process is named myentunnel.
+mkbundle --simple --machine-config /etc/mono/4.5/machine.config --config /etc/mono/config \
+  -o "$app/SSH/myentunnel.exe" stubs/MyEnTunnel/bin/Debug/net48/myentunnel.exe > /dev/null
+cp "$app/SSH/myentunnel.exe" tests/bin/Debug/net48/SSH/
+case "$1" in
+  test)
+    cd tests/bin/Debug/net48
+    xvfb-run -a mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe Tests.dll -parallel none ;;
+  start)
+    server=stubs/SettingsServer/bin/Debug/net48
+    mono "$server/setup.exe"
+    mono "$server/SettingsServer.exe" 8765 & trap 'kill $!' EXIT
+    sed -i 's#https://www.settings.example/settings/getSettings.asp#http://127.0.0.1:8765/settings/getSettings.asp#' "$app/Ralmelin.exe.config"
+    cd "$app"
+    xvfb-run -a -s "-screen 0 1280x800x24" mono Ralmelin.exe ;;
+esac

@@ -1,0 +1,81 @@
+''' <summary>
+''' Runs test code on one Windows Forms thread, as the program runs, after forgetting the program's forms
+''' and settings as at a new start; and answers the dialogs that the program opens there: each is recorded
+''' with its text, then closed with the next queued answer (OK when none is queued).
+''' </summary>
+Friend Module Ui
+    Public ReadOnly Dialogs As New List(Of String)
+    Public ReadOnly Answers As New Queue(Of DialogResult)
+    Private _host As Form
+
+    Public ReadOnly Property Settings As Ralmelin.My.MySettings
+        Get
+            Return Ralmelin.My.MySettings.Default
+        End Get
+    End Property
+
+    Public ReadOnly Property Forms As Ralmelin.My.MyProject.MyForms
+        Get
+            Return Ralmelin.My.MyProject.Forms
+        End Get
+    End Property
+
+    Public Sub Run(ByVal action As Action)
+        If _host Is Nothing Then
+            Dim ready As New Threading.ManualResetEvent(False)
+            Dim thread As New Threading.Thread(
+                Sub()
+                    _host = New Form
+                    Dim handle As IntPtr = _host.Handle
+                    AddHandler Application.ThreadExit, Sub() _host = Nothing
+                    Dim timer As New Timer With {.Interval = 150, .Enabled = True}
+                    AddHandler timer.Tick, AddressOf AnswerDialog
+                    ready.Set()
+                    Application.Run()
+                End Sub)
+            thread.SetApartmentState(Threading.ApartmentState.STA)
+            thread.IsBackground = True
+            thread.Start()
+            ready.WaitOne()
+        End If
+        Dialogs.Clear()
+        Answers.Clear()
+        Dim failure As Exception = Nothing
+        _host.Invoke(Sub()
+                         Try
+                             Forms.mainForm = Nothing
+                             Forms.settingsForm = Nothing
+                             Forms.connectionsForm = Nothing
+                             Forms.errorForm = Nothing
+                             Forms.DownloadUpdate = Nothing
+                             Settings.Reset()
+                             action()
+                         Catch ex As Exception
+                             failure = ex
+                         End Try
+                     End Sub)
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+    End Sub
+
+    ''' <summary>Shows the main window as a start with a connection code does, with these connections.</summary>
+    Public Function ShowMain(Optional ByVal connections As String = "") As Ralmelin.mainForm
+        Settings.ConnectionCode = "12345"
+        Settings.AutoUpdate = False
+        Settings.Connections = connections
+        Forms.mainForm.Show()
+        Return Forms.mainForm
+    End Function
+
+    Private Sub AnswerDialog(ByVal sender As Object, ByVal e As EventArgs)
+        For Each open As Form In Application.OpenForms.Cast(Of Form).Reverse()
+            If open.Modal Then
+                Dim text As Object = open.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(open)
+                Dim answer As DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
+                Dim save As Button = open.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Save")
+                Dialogs.Add(If(text, open.Text))
+                If save IsNot Nothing AndAlso answer = DialogResult.OK Then save.PerformClick() Else open.DialogResult = answer
+                Exit For
+            End If
+        Next
+    End Sub
+End Module
