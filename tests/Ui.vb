@@ -48,7 +48,10 @@ Friend Module Ui
                              Forms.connectionsForm = Nothing
                              Forms.errorForm = Nothing
                              Forms.DownloadUpdate = Nothing
-                             Settings.Reset()
+                             For Each setting As Configuration.SettingsProperty In Settings.Properties
+                                 Settings(setting.Name) = Convert.ChangeType(setting.DefaultValue, setting.PropertyType)
+                             Next
+                             Settings.Save()
                              action()
                          Catch ex As Exception
                              failure = ex
