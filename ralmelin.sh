@@ -21,7 +21,14 @@ case "$1" in
     server=stubs/SettingsServer/bin/Debug/net48
     mono "$server/setup.exe"
     mono "$server/SettingsServer.exe" 8765 & trap 'kill $!' EXIT
-    sed -i 's#https://www.settings.example/settings/getSettings.asp#http://127.0.0.1:8765/settings/getSettings.asp#' "$app/Ralmelin.exe.config"
     cd "$app"
+    # The settings address is a user setting: where Mono keeps this program's user settings, it is pointed at the stand-in.
+    config=~/.local/share/Ralmelin/Ralmelin.exe_Url_$(printf "file://$PWD/Ralmelin.exe" | sha1sum | cut -c1-40)/user.config
+    if [ ! -f "$config" ]; then
+      mkdir -p "$(dirname "$config")"
+      printf '%s\n' '<?xml version="1.0" encoding="utf-8"?>' '<configuration><userSettings><Ralmelin.My.MySettings>' \
+        '<setting name="SettingsURL" serializeAs="String"><value>http://127.0.0.1:8765/settings/getSettings.asp</value></setting>' \
+        '</Ralmelin.My.MySettings></userSettings></configuration>' > "$config"
+    fi
     xvfb-run -a -s "-screen 0 1280x800x24" mono Ralmelin.exe ;;
 esac

@@ -23,7 +23,7 @@ Public Class IniFile
                 If inSection Then Exit For
                 inSection = String.Equals(line, "[" & section & "]", StringComparison.OrdinalIgnoreCase)
                 If inSection Then insertAt = i + 1
-            ElseIf inSection AndAlso line <> "" Then
+            ElseIf inSection AndAlso line <> "" AndAlso Not line.StartsWith(";") Then
                 If String.Equals(Split(line, "=")(0).Trim(), key, StringComparison.OrdinalIgnoreCase) Then
                     lines(i) = key & "=" & value
                     IO.File.WriteAllLines(_path, lines)

@@ -6,9 +6,9 @@ Friend Module TestServer
     Public ReadOnly DataFolder As String = IO.Path.Combine(IO.Path.GetTempPath(), "ralmelin-data-" & Process.GetCurrentProcess().Id)
     Private _server As Process
 
-    Public Sub Start(Optional ByVal version As String = "3.0.1")
+    Public Sub Start(Optional ByVal version As String = "3.0.1", Optional ByVal setup As String = "setup.exe")
         IO.Directory.CreateDirectory(DataFolder)
-        IO.File.WriteAllText(IO.Path.Combine(DataFolder, "version.txt"), version & ";" & Address & "setup.exe")
+        IO.File.WriteAllText(IO.Path.Combine(DataFolder, "version.txt"), version & ";" & Address & setup)
         If _server IsNot Nothing Then Return
         Microsoft.VisualBasic.FileIO.FileSystem.CopyDirectory(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "settings"), IO.Path.Combine(DataFolder, "settings"), True)
         _server = Process.Start(New ProcessStartInfo("mono", "SettingsServer.exe 8765 " & DataFolder) With {.UseShellExecute = False, .RedirectStandardOutput = True})

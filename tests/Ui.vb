@@ -71,7 +71,8 @@ Friend Module Ui
 
     Private Sub AnswerDialog(ByVal sender As Object, ByVal e As EventArgs)
         For Each open As Form In Application.OpenForms.Cast(Of Form).Reverse()
-            If open.Modal Then
+            ' The download dialog closes itself when its download ends.
+            If open.Modal AndAlso Not TypeOf open Is Ralmelin.DownloadUpdate Then
                 Dim text As Object = open.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(open)
                 Dim answer As DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
                 Dim save As Button = open.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Save")
