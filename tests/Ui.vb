@@ -21,13 +21,13 @@ Friend Module Ui
     End Property
 
     Public Sub Run(ByVal action As Action)
-        If _host Is Nothing Then
+        ' The update ends the program by closing every window of its thread, this one too.
+        If _host Is Nothing OrElse _host.IsDisposed Then
             Dim ready As New Threading.ManualResetEvent(False)
             Dim thread As New Threading.Thread(
                 Sub()
                     _host = New Form
                     Dim handle As IntPtr = _host.Handle
-                    AddHandler Application.ThreadExit, Sub() _host = Nothing
                     Dim timer As New Timer With {.Interval = 150, .Enabled = True}
                     AddHandler timer.Tick, AddressOf AnswerDialog
                     ready.Set()

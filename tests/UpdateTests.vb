@@ -2,25 +2,25 @@ Public Class UpdateTests
     Private Const Quavitra As String = "HKEY_LOCAL_MACHINE\SOFTWARE\Elrorix\Quavitra"
 
     <Fact>
-    Public Sub ANewerVersionAtStartIsDownloadedAndInstalledAndTheProgramEnds()
+    Public Sub ANewerVersionAtStartIsDownloadedAndInstalledAndTheWindowsClose()
         TestServer.Start("3.0.2")
         IO.File.Delete("updates/setup.exe")
         Microsoft.Win32.Registry.SetValue(Quavitra, "Version", "3.0.0")
-        Dim ended As Boolean = False
+        Dim form As Ralmelin.mainForm = Nothing
         Dim progress As String = ""
         Ui.Run(Sub()
-                   AddHandler Application.ThreadExit, Sub() ended = True
+                   form = Forms.mainForm
                    AddHandler Forms.DownloadUpdate.FormClosed, Sub() progress = Forms.DownloadUpdate.lblProgress.Text
                    Settings.UpdateURL = TestServer.Address & "version.asp"
                    Settings.ConnectionCode = "12345"
                    Forms.mainForm.Show()
                End Sub)
-        ' The update runs when the main window has been shown, and ends the program's thread.
+        ' The update runs when the main window has been shown, and closes every window of the program.
         For i As Integer = 1 To 100
-            If ended Then Exit For
+            If form.IsDisposed Then Exit For
             Threading.Thread.Sleep(100)
         Next
-        Assert.True(ended)
+        Assert.True(form.IsDisposed)
         Assert.Equal(2, Dialogs.Count)
         Assert.StartsWith("Υπάρχει νεότερη έκδοση του προγράμματος (Quavitra v.3.0.2)", Dialogs(0))
         Assert.StartsWith("Η λήψη ολοκληρώθηκε κανονικά.", Dialogs(1))
