@@ -26,7 +26,10 @@ case "$1" in
     config=~/.local/share/Ralmelin/Ralmelin.exe_Url_$(printf "file://$PWD/Ralmelin.exe" | sha1sum | cut -c1-40)/user.config
     if [ ! -f "$config" ]; then
       mkdir -p "$(dirname "$config")"
-      printf '%s\n' '<?xml version="1.0" encoding="utf-8"?>' '<configuration><userSettings><Ralmelin.My.MySettings>' \
+      printf '%s\n' '<?xml version="1.0" encoding="utf-8"?>' '<configuration><configSections>' \
+        '<sectionGroup name="userSettings" type="System.Configuration.UserSettingsGroup, System, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b77a5c561934e089">' \
+        '<section name="Ralmelin.My.MySettings" type="System.Configuration.ClientSettingsSection, System, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b77a5c561934e089" />' \
+        '</sectionGroup></configSections><userSettings><Ralmelin.My.MySettings>' \
         '<setting name="SettingsURL" serializeAs="String"><value>http://127.0.0.1:8765/settings/getSettings.asp</value></setting>' \
         '</Ralmelin.My.MySettings></userSettings></configuration>' > "$config"
     fi
