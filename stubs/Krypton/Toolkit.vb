@@ -151,7 +151,6 @@ Namespace ComponentFactory.Krypton.Toolkit
 
         Public Sub New()
             AutoSize = True
-            ImageAlign = ContentAlignment.MiddleLeft
         End Sub
     End Class
 
