@@ -8,7 +8,7 @@ Public Class BridgeTests
     End Function
 
     <Fact>
-    Public Sub BridgeAnswersPrintersMachineAndUserAndCapturesTheWindow()
+    Public Sub BridgeAnswersPrintersMachineAndUserCapturesTheWindowAndShowsErrors()
         Dim desktop As String = Environment.GetFolderPath(Environment.SpecialFolder.Desktop)
         IO.Directory.CreateDirectory(desktop)
         Array.ForEach(IO.Directory.GetFiles(desktop, "Quavitra_*.png"), AddressOf IO.File.Delete)
@@ -23,6 +23,9 @@ Public Class BridgeTests
                    Assert.Equal(Environment.UserName, bridge.GetWinLogonName())
                    bridge.ScreenCupture()
                    Assert.Single(IO.Directory.GetFiles(desktop, "Quavitra_*.png"))
+                   bridge.ShowError("Σφάλμα της σελίδας", "details")
+                   Assert.Equal({"Save As", "Σφάλμα προγράμματος"}, Dialogs)
+                   Assert.Equal({"Σφάλμα της σελίδας", "details"}, {Forms.errorForm.errorDescriptionLabel.Text, Forms.errorForm.errorDetailBox.Text})
                End Sub)
     End Sub
 
