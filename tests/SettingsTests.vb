@@ -8,13 +8,15 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
-    Public Sub FetchedSettingsFillTheLabelsAndAreSavedWithTheTunnelFilesAndTheMenu()
+    Public Sub FetchedSettingsFillTheLabelsStopTheTunnelAndAreSavedWithTheTunnelFilesAndTheMenu()
         TestServer.Start()
         Ui.Run(Sub()
                    Settings.MachineID = "0123456789ABCDEF0123456789ABCDEF"
-                   ShowMain()
+                   ShowMain().GetSSH()
                    Settings.ConnectionCode = ""
                    Fetch("12345")
+                   Threading.Thread.Sleep(500)
+                   Assert.Empty(Process.GetProcessesByName("myentunnel"))
                    Assert.Equal({"Τα στοιχεία αποθηκεύτηκαν με επιτυχία!"}, Dialogs)
                    Dim form As Ralmelin.settingsForm = Forms.settingsForm
                    Assert.Equal({"Elrorix Demo Ltd", "Άδεια χρήσης για 5 σταθμούς εργασίας", "NAI"}, {form.CompNameLabel.Text, form.LisencesLabel.Text, form.UseSSHLabel.Text})
