@@ -1,8 +1,9 @@
 #!/usr/bin/env bash
 # Builds the program, its stand-ins and its tests, then:
-#   bash ralmelin.sh test    runs the tests under Xvfb
+#   bash ralmelin.sh test    runs the tests under Xvfb, with a HOME of their own
 #   bash ralmelin.sh start   installs the setup stand-in, starts the settings server stand-in on 127.0.0.1:8765
-#                            and starts the program from its folder, with its settings address pointed there
+#                            and starts the program from its folder, with its settings address pointed there,
+#                            on the display in DISPLAY, or under Xvfb where there is none
 set -eo pipefail
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
@@ -15,8 +16,11 @@ mkbundle --simple --machine-config /etc/mono/4.5/machine.config --config /etc/mo
 cp "$app/SSH/myentunnel.exe" tests/bin/Debug/net48/SSH/
 case "$1" in
   test)
+    runner=~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
     cd tests/bin/Debug/net48
-    xvfb-run -a mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe Tests.dll -parallel none ;;
+    # The tests' desktop captures, user settings and HKCU registry values go to a HOME of their own.
+    home=$(mktemp -d) && trap 'rm -rf "$home"' EXIT
+    env -u XDG_CONFIG_HOME -u XDG_DATA_HOME -u XDG_DESKTOP_DIR HOME="$home" xvfb-run -a mono "$runner" Tests.dll -parallel none ;;
   start)
     server=stubs/SettingsServer/bin/Debug/net48
     mono "$server/setup.exe"
@@ -33,5 +37,5 @@ case "$1" in
         '<setting name="SettingsURL" serializeAs="String"><value>http://127.0.0.1:8765/settings/getSettings.asp</value></setting>' \
         '</Ralmelin.My.MySettings></userSettings></configuration>' > "$config"
     fi
-    xvfb-run -a -s "-screen 0 1280x800x24" mono Ralmelin.exe ;;
+    if [ -n "$DISPLAY" ]; then mono Ralmelin.exe; else xvfb-run -a -s "-screen 0 1280x800x24" mono Ralmelin.exe; fi ;;
 esac
