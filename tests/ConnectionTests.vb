@@ -66,14 +66,22 @@ Public Class ConnectionTests
         Ui.Run(Sub()
                    ShowMain(Two)
                    Forms.connectionsForm.Show()
-                   Grid().Rows.Add(True, False, "", "https://reports.example")
-                   Grid().CurrentCell = Grid().Rows(2).Cells(2)
-                   For Each cells As String() In {({"", "https://reports.example"}), ({"Reports", ""}), ({"Reports", "reports.example"})}
+                   ' The new row's description, then its URL cell, then the row left from the URL's edit.
+                   For Each cell As Object() In {({2, "Wiki"}), ({3, "wiki.example/home"})}
+                       Grid().CurrentCell = Grid().Rows(2).Cells(cell(0))
+                       Grid().BeginEdit(True)
+                       Grid().EditingControl.Text = cell(1)
+                   Next
+                   Press(Keys.Up)
+                   Assert.Empty(Dialogs)
+                   Assert.Equal(1, Grid().CurrentCell.RowIndex)
+                   Assert.Equal("http://wiki.example/home", Grid().Rows(2).Cells(3).Value)
+                   For Each cells As String() In {({"", "https://reports.example"}), ({"Reports", ""})}
                        Grid().Rows(2).SetValues(True, False, cells(0), cells(1))
+                       Grid().CurrentCell = Grid().Rows(2).Cells(2)
                        Press(Keys.Up)
                    Next
-                   Assert.Equal(1, Grid().CurrentCell.RowIndex)
-                   Assert.Equal("http://reports.example", Grid().Rows(2).Cells(3).Value)
+                   Assert.Equal(2, Grid().CurrentCell.RowIndex)
                    Assert.Equal({"Πρέπει να συμπληρώσετε την περιγραφή!", "Πρέπει να συμπληρώσετε την διεύθυνση!"}, Dialogs)
                End Sub)
     End Sub

@@ -208,18 +208,33 @@ Namespace ComponentFactory.Krypton.Toolkit
     End Class
 
     ''' <summary>
-    ''' A DataGridView that raises RowValidating when the current cell leaves its row (a cancel keeps it there),
-    ''' and UserDeletingRow before the Delete key removes the selected rows, as the grid does on Windows.
+    ''' A DataGridView that raises RowValidating when the current cell leaves its row for another row, after ending
+    ''' the cell's edit (a cancel keeps it there), and UserDeletingRow before the Delete key removes the selected
+    ''' rows, as the grid does on Windows. Mono's own move of the current cell to the next new row, when the new
+    ''' row's edit ends, is not made: on Windows the current cell stays in that row.
     ''' </summary>
     Public Class KryptonDataGridView
         Inherits DataGridView
 
+        Private _newRowEditEnded As Boolean
+
+        Protected Overrides Sub OnCellEndEdit(ByVal e As DataGridViewCellEventArgs)
+            _newRowEditEnded = e.RowIndex = NewRowIndex
+            MyBase.OnCellEndEdit(e)
+        End Sub
+
         Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
-            If CurrentCell IsNot Nothing AndAlso rowIndex <> CurrentCell.RowIndex Then
+            If CurrentCell IsNot Nothing AndAlso rowIndex >= 0 AndAlso rowIndex <> CurrentCell.RowIndex Then
+                If _newRowEditEnded Then
+                    _newRowEditEnded = False
+                    Return False
+                End If
+                If IsCurrentCellInEditMode Then EndEdit()
                 Dim e As New DataGridViewCellCancelEventArgs(CurrentCell.ColumnIndex, CurrentCell.RowIndex)
                 OnRowValidating(e)
                 If e.Cancel Then Return False
             End If
+            _newRowEditEnded = False
             Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
         End Function
 
