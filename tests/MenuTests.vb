@@ -4,8 +4,10 @@ Public Class MenuTests
     Public Sub ThemeMenuChecksOnlyTheChosenItemAndSavesIt()
         Ui.Run(Sub()
                    Dim form As Ralmelin.mainForm = ShowMain()
+                   Dim colour As Color = form.BackColor
                    form.Office2007BlackToolStripMenuItem.PerformClick()
                    Assert.Equal(PaletteModeManager.Office2007Black, form.KryptonManager.GlobalPaletteMode)
+                   Assert.NotEqual(colour, form.BackColor)
                    Assert.Equal({"Office 2007 Black"}, form.ThemesMenu.DropDownItems.OfType(Of ToolStripMenuItem).Where(Function(i) i.Checked).Select(Function(i) i.Text))
                    Settings.Reload()
                    Assert.Equal("4", Settings.ThemeCode)

@@ -1,5 +1,6 @@
 ' Stand-in for the Krypton Suite's toolkit (ComponentFactory.Krypton.Toolkit), which no registry here serves:
-' plain Windows Forms controls with only the members that Ralmelin's forms use. Palettes and styles are kept, not drawn.
+' plain Windows Forms controls with only the members that Ralmelin's forms use. Each palette is one plain colour
+' scheme of the forms; styles are kept, not drawn.
 Namespace ComponentFactory.Krypton.Toolkit
 
     Public Enum PaletteModeManager
@@ -49,11 +50,20 @@ Namespace ComponentFactory.Krypton.Toolkit
         FormClose
     End Enum
 
-    ''' <summary>Keeps the palette mode that all forms share.</summary>
+    ''' <summary>
+    ''' Keeps the palette mode that all forms share and colours every KryptonForm with it: a plain background
+    ''' colour for each palette, with white text where it is dark.
+    ''' </summary>
     Public Class KryptonManager
         Inherits Component
 
         Private Shared _globalPaletteMode As PaletteModeManager = PaletteModeManager.Office2007Blue
+
+        ''' <summary>The background of each palette, in the order of PaletteModeManager.</summary>
+        Private Shared ReadOnly Backgrounds As Color() = {
+            SystemColors.Control, Color.FromArgb(196, 218, 250), Color.FromArgb(191, 219, 255), Color.FromArgb(208, 212, 221),
+            Color.FromArgb(83, 83, 83), Color.FromArgb(207, 221, 238), Color.FromArgb(233, 236, 240), Color.FromArgb(60, 60, 60),
+            Color.FromArgb(33, 58, 100), Color.FromArgb(248, 176, 96), Color.FromArgb(84, 52, 120)}
 
         Public Sub New(ByVal container As IContainer)
             container.Add(Me)
@@ -65,12 +75,26 @@ Namespace ComponentFactory.Krypton.Toolkit
             End Get
             Set(ByVal value As PaletteModeManager)
                 _globalPaletteMode = value
+                For Each form As Form In Application.OpenForms
+                    If TypeOf form Is KryptonForm Then Apply(form)
+                Next
             End Set
         End Property
+
+        Friend Shared Sub Apply(ByVal form As Form)
+            form.BackColor = Backgrounds(_globalPaletteMode)
+            form.ForeColor = If(form.BackColor.GetBrightness() < 0.4, Color.White, SystemColors.ControlText)
+        End Sub
     End Class
 
+    ''' <summary>A form that takes the current palette when it loads.</summary>
     Public Class KryptonForm
         Inherits Form
+
+        Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+            MyBase.OnLoad(e)
+            KryptonManager.Apply(Me)
+        End Sub
     End Class
 
     Public Class KryptonPanel
@@ -184,6 +208,11 @@ Namespace ComponentFactory.Krypton.Toolkit
 
     Public Class KryptonMaskedTextBox
         Inherits MaskedTextBox
+
+        Public Sub New()
+            ' Input keeps dark text on its white background whatever the palette.
+            ForeColor = SystemColors.WindowText
+        End Sub
     End Class
 
     Public Class PaletteBack
@@ -197,11 +226,21 @@ Namespace ComponentFactory.Krypton.Toolkit
     Public Class KryptonTextBox
         Inherits TextBox
 
+        Public Sub New()
+            ' Input keeps dark text on its white background whatever the palette.
+            ForeColor = SystemColors.WindowText
+        End Sub
+
         Public ReadOnly Property StateCommon As New PaletteInputState
     End Class
 
     Public Class KryptonRichTextBox
         Inherits RichTextBox
+
+        Public Sub New()
+            ' Input keeps dark text on its white background whatever the palette.
+            ForeColor = SystemColors.WindowText
+        End Sub
 
         Public ReadOnly Property ButtonSpecs As New List(Of ButtonSpecAny)
         Public Property AllowButtonSpecToolTips As Boolean
