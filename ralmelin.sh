@@ -20,7 +20,7 @@ case "$1" in
     cd tests/bin/Debug/net48
     # The tests' desktop captures, user settings and HKCU registry values go to a HOME of their own.
     home=$(mktemp -d) && trap 'rm -rf "$home"' EXIT
-    env -u XDG_CONFIG_HOME -u XDG_DATA_HOME -u XDG_DESKTOP_DIR HOME="$home" xvfb-run -a mono "$runner" Tests.dll -parallel none ;;
+    env -u XDG_CONFIG_HOME -u XDG_DATA_HOME -u XDG_DESKTOP_DIR HOME="$home" xvfb-run -a mono "$runner" Tests.dll -parallel none -noappdomain ;;
   start)
     server=stubs/SettingsServer/bin/Debug/net48
     mono "$server/setup.exe"

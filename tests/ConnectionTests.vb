@@ -38,9 +38,9 @@ Public Class ConnectionTests
                    Assert.Empty(Process.GetProcessesByName("myentunnel"))
                    form.ConnectionsToolStripMenuItem.DropDownItems(1).PerformClick()
                    form.ConnectionsToolStripMenuItem.DropDownItems(2).PerformClick()
-                   Assert.Single(Process.GetProcessesByName("myentunnel"))
+                   Dim tunnel As Process = Assert.Single(Process.GetProcessesByName("myentunnel"))
                    form.KillSSH()
-                   Threading.Thread.Sleep(500)
+                   tunnel.WaitForExit(5000)
                    Assert.Empty(Process.GetProcessesByName("myentunnel"))
                End Sub)
     End Sub

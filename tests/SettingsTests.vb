@@ -13,9 +13,10 @@ Public Class SettingsTests
         Ui.Run(Sub()
                    Settings.MachineID = "0123456789ABCDEF0123456789ABCDEF"
                    ShowMain().GetSSH()
+                   Dim tunnel As Process = Assert.Single(Process.GetProcessesByName("myentunnel"))
                    Settings.ConnectionCode = ""
                    Fetch("12345")
-                   Threading.Thread.Sleep(500)
+                   tunnel.WaitForExit(5000)
                    Assert.Empty(Process.GetProcessesByName("myentunnel"))
                    Assert.Equal({"Τα στοιχεία αποθηκεύτηκαν με επιτυχία!"}, Dialogs)
                    Dim form As Ralmelin.settingsForm = Forms.settingsForm

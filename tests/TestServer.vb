@@ -10,9 +10,9 @@ Friend Module TestServer
         IO.Directory.CreateDirectory(DataFolder)
         IO.File.WriteAllText(IO.Path.Combine(DataFolder, "version.txt"), version & ";" & Address & setup)
         If _server IsNot Nothing Then Return
-        Microsoft.VisualBasic.FileIO.FileSystem.CopyDirectory(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "settings"), IO.Path.Combine(DataFolder, "settings"), True)
+        Microsoft.VisualBasic.FileIO.FileSystem.CopyDirectory(IO.Path.Combine("data", "settings"), IO.Path.Combine(DataFolder, "settings"), True)
         _server = Process.Start(New ProcessStartInfo("mono", "SettingsServer.exe 8765 " & DataFolder) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() _server.Kill()
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() _server.Kill()
         For i As Integer = 1 To 100
             Try
                 Net.WebRequest.Create(Address & "version.asp").GetResponse().Close()

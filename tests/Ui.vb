@@ -26,12 +26,17 @@ Friend Module Ui
             Dim ready As New Threading.ManualResetEvent(False)
             Dim thread As New Threading.Thread(
                 Sub()
-                    _host = New Form
-                    Dim handle As IntPtr = _host.Handle
+                    Dim host As New Form
+                    _host = host
+                    Dim handle As IntPtr = host.Handle
                     Dim timer As New Timer With {.Interval = 150, .Enabled = True}
                     AddHandler timer.Tick, AddressOf AnswerDialog
                     ready.Set()
-                    Application.Run()
+                    ' Under Mono the update's quit message may end this loop rather than the dialog's, and the
+                    ' host window stays: the loop then runs again, for the calls still queued to the host.
+                    Do
+                        Application.Run()
+                    Loop Until host.IsDisposed
                 End Sub)
             thread.SetApartmentState(Threading.ApartmentState.STA)
             thread.IsBackground = True

@@ -5,7 +5,13 @@ Public Class UpdateTests
     Public Sub ANewerVersionAtStartIsDownloadedAndInstalledAndTheWindowsClose()
         TestServer.Start("3.0.2")
         IO.File.Delete("updates/setup.exe")
-        Microsoft.Win32.Registry.SetValue(Quavitra, "Version", "3.0.0")
+        ' Written to the registry's file now, so that this process's copy of the key is not written over the
+        ' installer's version later.
+        Using key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("SOFTWARE\Elrorix\Quavitra")
+            key.SetValue("Version", "3.0.0")
+            key.Flush()
+        End Using
+        Dim running As Integer() = Process.GetProcesses().Select(Function(p) p.Id).ToArray()
         Dim form As Ralmelin.mainForm = Nothing
         Dim progress As String = ""
         Ui.Run(Sub()
@@ -13,6 +19,8 @@ Public Class UpdateTests
                    AddHandler Forms.DownloadUpdate.FormClosed, Sub() progress = Forms.DownloadUpdate.lblProgress.Text
                    Settings.UpdateURL = TestServer.Address & "version.asp"
                    Settings.ConnectionCode = "12345"
+                   ' With a machine ID, the start writes nothing to that registry key.
+                   Settings.MachineID = "0123456789ABCDEF0123456789ABCDEF"
                    Forms.mainForm.Show()
                End Sub)
         ' The update runs when the main window has been shown, and closes every window of the program.
@@ -33,6 +41,10 @@ Public Class UpdateTests
             Threading.Thread.Sleep(100)
         Next
         Assert.Contains(">3.0.1<", IO.File.ReadAllText(values))
+        ' The installer stand-in may still be ending: waited for, so that the next test's process scan does not meet it.
+        For Each started As Process In Process.GetProcesses().Where(Function(p) Not running.Contains(p.Id))
+            started.WaitForExit(10000)
+        Next
     End Sub
 
     <Fact>
