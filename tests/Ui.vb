@@ -31,6 +31,17 @@ Friend Module Ui
                     Dim handle As IntPtr = host.Handle
                     Dim timer As New Timer With {.Interval = 150, .Enabled = True}
                     AddHandler timer.Tick, AddressOf AnswerDialog
+                    Dim current As Threading.Thread = Threading.Thread.CurrentThread
+                    ' At exit the windows close and the loop ends, so that the runtime does not abort this thread
+                    ' while it paints.
+                    AddHandler AppDomain.CurrentDomain.ProcessExit,
+                        Sub()
+                            If Not host.IsDisposed Then host.BeginInvoke(Sub()
+                                                                             Application.ExitThread()
+                                                                             host.Dispose()
+                                                                         End Sub)
+                            current.Join(10000)
+                        End Sub
                     ready.Set()
                     ' Under Mono the update's quit message may end this loop rather than the dialog's, and the
                     ' host window stays: the loop then runs again, for the calls still queued to the host.
