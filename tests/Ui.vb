@@ -21,7 +21,7 @@ Friend Module Ui
     End Property
 
     Public Sub Run(ByVal action As Action)
-        ' The update ends the program by closing every window of its thread, this one too.
+        ' On .NET the update ends the program by closing every window of its thread, this one too.
         If _host Is Nothing OrElse _host.IsDisposed Then
             Dim ready As New Threading.ManualResetEvent(False)
             Dim thread As New Threading.Thread(
