@@ -105,10 +105,9 @@ Public Class mainForm
     End Sub
 
     Private Sub ChangeTabTitle(sender As Object, e As EventArgs)
-        ' The title is written to whichever page is selected when the document completes, not to
-        ' the page that owns the sender.
-        KryptonNavigator1.SelectedPage.Text = sender.Tag & " - " & sender.DocumentTitle
-        KryptonNavigator1.SelectedPage.ToolTipTitle = sender.Tag & " - " & sender.DocumentTitle
+        ' The title is written to the page that owns the sender, whichever page is selected.
+        sender.Parent.Text = sender.Tag & " - " & sender.DocumentTitle
+        sender.Parent.ToolTipTitle = sender.Tag & " - " & sender.DocumentTitle
         Me.Text = "Ralmelin - " & sender.DocumentTitle
     End Sub
 

@@ -21,10 +21,14 @@ Public Class ConnectionTests
                    Dim navigator = form.KryptonNavigator1
                    Assert.Equal({"Intranet", "Portal"}, navigator.Pages.Select(Function(p) p.Text))
                    Assert.Same(navigator.Pages(0), navigator.SelectedPage)
-                   Assert.IsType(Of Ralmelin.JavaScriptClass)(navigator.Pages(1).Controls.OfType(Of WebBrowser).Single().ObjectForScripting)
+                   Dim portal As WebBrowser = navigator.Pages(1).Controls.OfType(Of WebBrowser).Single()
+                   Assert.IsType(Of Ralmelin.JavaScriptClass)(portal.ObjectForScripting)
+                   ' A page that completes while another is selected titles its own tab.
+                   GetType(WebBrowser).GetMethod("OnDocumentCompleted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(portal, {New WebBrowserDocumentCompletedEventArgs(Nothing)})
+                   Assert.Equal({"Intranet", "Portal - " & portal.DocumentTitle, "Portal - " & portal.DocumentTitle}, {navigator.Pages(0).Text, navigator.Pages(1).Text, navigator.Pages(1).ToolTipTitle})
                    Dim closeButton As Button = navigator.Controls.OfType(Of FlowLayoutPanel).Single().Controls.OfType(Of Button).Single(Function(b) b.Tag.Tag Is navigator.Pages(0))
                    closeButton.PerformClick()
-                   Assert.Equal("Portal", navigator.Pages.Single().Text)
+                   Assert.Equal("Portal - " & portal.DocumentTitle, navigator.Pages.Single().Text)
                    Assert.Same(navigator.Pages(0), navigator.SelectedPage)
                End Sub)
     End Sub
