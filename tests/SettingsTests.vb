@@ -26,7 +26,7 @@ Public Class SettingsTests
                    Assert.Equal("1|0|Intranet|http://intranet.example/" & vbCrLf & "0|1|Accounting over SSH|http://127.0.0.1:8080/accounting", Settings.Connections)
                    Assert.Equal("8080:127.0.0.1:80" & vbCrLf & "8443:127.0.0.1:443", IO.File.ReadAllText("SSH/localports.txt"))
                    Assert.Equal("3389:127.0.0.1:3389", IO.File.ReadAllText("SSH/remoteports.txt"))
-                   Assert.Equal({"[Connection]", "Host=127.0.0.1", "Port=22", "Username=quavitra", "PasswordSalt1=4F1A", "PasswordSalt2=9C2E", "Password=D41D8CD98F00B204"}, IO.File.ReadAllLines("SSH/myentunnel.ini"))
+                   Assert.Equal({"[Connection]", "Host=127.0.0.1", "Port=22", "Username=quavitra", "PasswordSalt1=4F1A", "PasswordSalt2=9C2E", "Password=1B2M2Y8AsgTpgAmY7PhCfg=="}, IO.File.ReadAllLines("SSH/myentunnel.ini"))
                    Assert.Equal("0x23,0xc3f1a5b7e9d2", Microsoft.Win32.Registry.GetValue("HKEY_CURRENT_USER\Software\SimonTatham\PuTTY\SshHostKeys", "rsa2@22:127.0.0.1", ""))
                    Assert.Equal({"Intranet", "Accounting over SSH", "", "Προσθήκη / Επεξεργασία Συνδέσεων"}, Forms.mainForm.ConnectionsToolStripMenuItem.DropDownItems.Cast(Of ToolStripItem).Select(Function(i) i.Text))
                    Assert.Equal("http://intranet.example/", Forms.mainForm.KryptonNavigator1.Pages.Single().Tag)
