@@ -145,11 +145,11 @@ Public Class JavaScriptClass
 
 
     Public Sub CheckForUpdate(ByVal auto As Integer)
-        Dim UpdateURL As String = My.Settings.UpdateURL, VersionStr As String, VersionNum As Integer, Vdtls As String()
-        Dim currentpath As String, VOnline As String, VLocal As String, VersionURL As Integer = 0
+        Dim UpdateURL As String = My.Settings.UpdateURL, VersionStr As String, VersionNum As Version, Vdtls As String()
+        Dim currentpath As String, VOnline As String, VLocal As String, VersionURL As Version = Nothing
         Dim compCode As String = My.Settings.CompCode, req As HttpWebRequest, reqQ As HttpWebResponse, HMTL As String
         Dim reader As StreamReader
-        VersionNum = 0
+        VersionNum = Nothing
         currentpath = Environment.CurrentDirectory
         req = DirectCast(HttpWebRequest.Create(UpdateURL & "?CompCode=" & compCode), HttpWebRequest)
         reqQ = DirectCast(req.GetResponse(), HttpWebResponse)
@@ -160,8 +160,8 @@ Public Class JavaScriptClass
             Vdtls = HMTL.Split(";")
             VersionStr = Vdtls(0)
             VLocal = mainForm.LocalVersion
-            VersionURL = Replace(VersionStr, ".", "")
-            VersionNum = Replace(VLocal, ".", "")
+            VersionURL = New Version(VersionStr)
+            VersionNum = New Version(VLocal)
             If (VersionNum < VersionURL) Then
                 MsgBox("Υπάρχει νεότερη έκδοση του προγράμματος (Quavitra v." & VersionStr & ")" + vbNewLine + vbNewLine + "Πατήστε ΟΚ για να αρχίσει η λήψη του προγράμματος αναβάθμισης.", MsgBoxStyle.Information, "Αναβάθμιση Quavitra")
                 mainForm.UpdateURL = HMTL.Split(";")(1)

@@ -58,7 +58,8 @@ Public Class UpdateTests
                    form.CheckUpdateMenu.PerformClick()
                    Assert.Equal({"Το πρόγραμμα είναι ενημερωμένο με την τελευταία έκδοση του Quavitra."}, Dialogs)
                End Sub)
-        TestServer.Start("3.0.2", "missing.exe")
+        ' 3.1 is newer than 3.0.1, though it has fewer digits.
+        TestServer.Start("3.1", "missing.exe")
         Ui.Run(Sub()
                    Dim form As Ralmelin.mainForm = ShowMain()
                    Settings.UpdateURL = TestServer.Address & "version.asp"
