@@ -43,7 +43,12 @@ Public Class mainForm
             MachineID = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\Software\Elrorix\Quavitra\", "MachineKey", "")
             If String.IsNullOrEmpty(MachineID) = True Then
                 MachineID = UCase(Replace(Guid.NewGuid().ToString(), "-", ""))
-                My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\Software\Elrorix\Quavitra\", "MachineKey", MachineID)
+                ' A user without rights to the machine-wide key keeps the ID in the settings alone.
+                Try
+                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\Software\Elrorix\Quavitra\", "MachineKey", MachineID)
+                Catch ex As UnauthorizedAccessException
+                Catch ex As Security.SecurityException
+                End Try
 
                 My.Settings.MachineID = MachineID
             Else
