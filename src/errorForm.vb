@@ -17,7 +17,7 @@ Public Class errorForm
             Dim smtp As New SmtpClient  'set smtp-server with port number  
             Dim mail As New MailMessage
             'add username and password for authentication  
-            smtp.Credentials = New Net.NetworkCredential("errors@mailer.example", "YOUR_SMTP_PASSWORD")
+            smtp.Credentials = New Net.NetworkCredential(My.Settings.SmtpUser, My.Settings.SmtpPassword)
             'the port that you want to send
             'the port that you want to send
             smtp.Port = 587
@@ -34,9 +34,12 @@ Public Class errorForm
             msg.Body = body
             'send mail  
             smtp.Send(msg)
+            msg.Dispose()
+            smtp.Dispose()
             Me.Close()
 
         Catch ex As Exception
+            MsgBox("Η αποστολή του σφάλματος απέτυχε." & vbNewLine & ex.Message, MsgBoxStyle.Critical, "Αποστολή σφάλματος")
         End Try
 
     End Sub
