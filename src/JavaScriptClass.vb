@@ -113,6 +113,7 @@ Public Class JavaScriptClass
         If mainForm.SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             adImage.Save(mainForm.SaveFileDialog1.FileName, System.Drawing.Imaging.ImageFormat.Png)
         End If
+        adImage.Dispose()
     End Sub
 
     'Function to Get the MachineKey from the settings
@@ -154,8 +155,11 @@ Public Class JavaScriptClass
         req = DirectCast(HttpWebRequest.Create(UpdateURL & "?CompCode=" & compCode), HttpWebRequest)
         reqQ = DirectCast(req.GetResponse(), HttpWebResponse)
         reader = New StreamReader(reqQ.GetResponseStream(), System.Text.Encoding.[Default])
-        HMTL = reader.ReadToEnd()
-        reader.Close()
+        Try
+            HMTL = reader.ReadToEnd()
+        Finally
+            reader.Close()
+        End Try
         If HMTL <> "" Then
             Vdtls = HMTL.Split(";")
             VersionStr = Vdtls(0)

@@ -277,6 +277,7 @@ Public Class mainForm
         If SaveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             bmpScreenCapture.Save(SaveFileDialog1.FileName, System.Drawing.Imaging.ImageFormat.Png)
         End If
+        bmpScreenCapture.Dispose()
     End Sub
 
     Private Sub ChangeTheme(ByVal sender As Object, ByVal e As EventArgs) Handles Office2010BlackToolStripMenuItem.Click, ProfessionalSystemToolStripMenuItem.Click, Office2010SilverToolStripMenuItem.Click, Office2010BlueToolStripMenuItem.Click, Office2007SilverToolStripMenuItem.Click, Office2007BlueToolStripMenuItem.Click, Office2007BlackToolStripMenuItem.Click, SparkleOrangeToolStripMenuItem.Click, SparklePurpleToolStripMenuItem.Click, SparkleBlueToolStripMenuItem.Click, ProfessionalOffice2003ToolStripMenuItem.Click

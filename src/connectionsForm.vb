@@ -23,7 +23,7 @@ Public Class connectionsForm
             result = False
         Else
             line = sender.Rows.Item(e.RowIndex).Cells.Item(3).Value
-            If (InStrRev(line, "http://") <> 1) And (InStrRev(line, "https://") <> 1) Then sender.Rows.Item(e.RowIndex).Cells.Item(3).Value = "http://" + line
+            If (InStr(line, "http://") <> 1) And (InStr(line, "https://") <> 1) Then sender.Rows.Item(e.RowIndex).Cells.Item(3).Value = "http://" + line
         End If
 
     End Sub

@@ -105,8 +105,11 @@ Public Class settingsForm
                WebResp.GetResponseStream, System.Text.Encoding.Default)
 
             'Get the result
-            ResultString = strmRdr.ReadToEnd()
-            strmRdr.Close()
+            Try
+                ResultString = strmRdr.ReadToEnd()
+            Finally
+                strmRdr.Close()
+            End Try
 
             ' Fields are picked by row position, not by name, so the server's row order is the
             ' contract. Each row is name=value and only the text after the first '=' is kept, e.g.
